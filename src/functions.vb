@@ -1,0 +1,67 @@
+Imports System.Runtime.InteropServices
+
+Module functions
+    Private Const ERROR_NOT_SUPPORTED As Integer = 50
+    Private Const ERROR_INSUFFICIENT_BUFFER As Integer = 122
+
+    ''' <summary>
+    ''' SetLastError lets a False result be explained through Marshal.GetLastWin32Error.
+    ''' </summary>
+    <DllImport("CoreDll.dll", SetLastError:=True, CharSet:=CharSet.Ansi, ExactSpelling:=True)> _
+    Public Function KernelIoControl(ByVal dwIoControlCode As Int32, ByVal lpInBuf As IntPtr, ByVal nInBufSize As Int32, _
+    ByVal lpOutBuf As Byte(), ByVal nOutBufSize As Int32, ByRef lpBytesReturned As Int32) As Boolean
+    End Function
+
+
+    Private METHOD_BUFFERED As Integer = 0
+    Private FILE_ANY_ACCESS As Integer = 0
+    Private FILE_DEVICE_HAL As Integer = &H101
+    ''' <summary>
+    ''' &amp;H101 * &amp;H10000 Or &amp;H54 evaluates to &amp;H1010054.
+    ''' </summary>
+    Private IOCTL_HAL_GET_DEVICEID As Int32 = (FILE_DEVICE_HAL * &H10000) Or (FILE_ANY_ACCESS * &H4000) Or &H54 Or METHOD_BUFFERED
+
+    ''' <summary>
+    ''' Builds "yyyy-MM-dd HH:mm:ss" with zero padding, so day 5, month 3 and hour 9 become "05",
+    ''' "03" and "09".
+    ''' </summary>
+    Function CurrentDateTime() As String
+
+        Dim sdate, smonth, syear, stime1, stime2, ssecond As String
+        Dim sReturn As String = ""
+
+        ' Trim turns the number from Day into a string so its length can be checked for padding.
+        sdate = Trim(Day(Now))
+        If sdate.Length = 1 Then 'μήπως η ημερομηνία είναι ένας αριθμός
+            sdate = "0" & sdate 'τότε συμπληρώνω και από μπροστά ένα 0
+        End If
+
+        smonth = Trim(Month(Now))
+        If smonth.Length = 1 Then
+            smonth = "0" & smonth
+        End If
+
+        syear = Trim(Year(Now))
+
+        ' Hour returns 0 to 23, so the result is in 24-hour time.
+        stime1 = Trim(Hour(Now))
+        If stime1.Length = 1 Then
+            stime1 = "0" & stime1
+        End If
+
+        stime2 = Trim(Minute(Now))
+        If stime2.Length = 1 Then
+            stime2 = "0" & stime2
+        End If
+
+        ssecond = Trim(Second(Now))
+        If ssecond.Length = 1 Then
+            ssecond = "0" & ssecond
+        End If
+
+        sReturn = syear & "-" & smonth & "-" & sdate & " " & stime1 & ":" & stime2 & ":" & ssecond
+
+        Return sReturn
+    End Function
+
+End Module
