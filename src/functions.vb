@@ -31,7 +31,7 @@ Module functions
         Dim sReturn As String = ""
 
         ' Trim turns the number from Day into a string so its length can be checked for padding.
-        sdate = Trim(Day(Now))
+        sdate = Trim(DateAndTime.Day(Now))
         If sdate.Length = 1 Then 'μήπως η ημερομηνία είναι ένας αριθμός
             sdate = "0" & sdate 'τότε συμπληρώνω και από μπροστά ένα 0
         End If
