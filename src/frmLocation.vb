@@ -19,7 +19,7 @@ Public Class frmLocation
         Me.txtLocationCode.Focus()
     End Sub
 
-    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         ClearScreen()
     End Sub
 

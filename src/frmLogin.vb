@@ -69,7 +69,7 @@ Public Class frmLogin
         End If
     End Sub
 
-    Private Sub CountBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub CountBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CountBox.KeyPress
         If Asc(e.KeyChar) = 13 Then
             OkButton_Click(Me, e)
         End If
