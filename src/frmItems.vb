@@ -122,6 +122,12 @@ Public Class frmItems
         End If
     End Sub
 
+    Private Sub txtItemCode_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles txtItemCode.PreviewKeyDown
+        ' Windows Forms moves the focus on Tab before the key comes up; keeping Tab in the box lets
+        ' a scanner's Tab suffix reach txtBarcode2_KeyUp, as Enter does.
+        e.IsInputKey = (e.KeyCode = Keys.Tab)
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
