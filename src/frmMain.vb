@@ -39,7 +39,7 @@ Public Class frmMain
     End Sub
 
     Private Sub FinalizeCount()
-        Dim filein As System.IO.StreamReader
+        Dim filein As System.IO.StreamReader = Nothing
         Dim aline As String
         Dim tmpstr As String
         Dim tmpstrary() As String
@@ -95,8 +95,13 @@ Public Class frmMain
                         End If
                     End If
                 Loop Until aline Is Nothing
-                filein.Close()
             Catch ex As Exception
+                ' A short line or a read error stops the Logout before anything is written and
+                ' keeps the log, so no scan is lost.
+                MsgBox("The count could not be finalized: " & ex.Message)
+                Exit Sub
+            Finally
+                If filein IsNot Nothing Then filein.Close()
             End Try
             ' An upper bound above zero means at least one record was read; otherwise no export
             ' file is written.
@@ -151,11 +156,17 @@ Public Class frmMain
                     fileout.Flush()
                     fileout.Close()
                 Catch ex As Exception
-
+                    MsgBox("The count could not be finalized: " & ex.Message)
+                    Exit Sub
+                Finally
+                    ' After a failed write the close fails again, but it still frees the file.
+                    Try
+                        fileout.Close()
+                    Catch
+                    End Try
                 End Try
             End If
-            ' The log is deleted even when reading or writing threw, because both errors are
-            ' caught above.
+            ' The log is deleted only once the export is written; an error above keeps it.
             System.IO.File.Delete("scanapp_temp_output.txt")
         End If
     End Sub

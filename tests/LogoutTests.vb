@@ -25,11 +25,32 @@ Public Class LogoutTests
     End Sub
 
     <Fact>
-    Public Sub LogoutWithoutScanLogWritesNothing()
+    Public Sub LogoutWithoutScanLogWritesNothingAndAFailedExportKeepsTheLog()
         Dim menu As New frmMain
         menu.Show()
         menu.Exitbutton.PerformClick()
         Assert.True(menu.IsDisposed)
         Assert.False(File.Exists("scanapp_output.txt"))
+
+        OnForms()
+        Dim log As String() = {"""u1"",""1"",""t"",""7"",""ITEMA01""", """u1"",""1""", """u1"",""1"",""t"",""7"",""ITEMC03"""}
+        File.WriteAllLines("scanapp_temp_output.txt", log)
+        menu = New frmMain
+        menu.Show()
+        menu.Exitbutton.PerformClick()
+        Assert.False(File.Exists("scanapp_output.txt"))
+        Assert.Equal(log, File.ReadAllLines("scanapp_temp_output.txt"))
+        ' The next scan appends to the log, which the failed Logout must have let go of.
+        File.AppendAllText("scanapp_temp_output.txt", "")
+
+        ' A full disk, as the export file's path.
+        Diagnostics.Process.Start("ln", "-s /dev/full scanapp_output.txt").WaitForExit()
+        File.WriteAllLines("scanapp_temp_output.txt", log.Take(1))
+        menu = New frmMain
+        menu.Show()
+        menu.Exitbutton.PerformClick()
+        Assert.Equal(log.Take(1), File.ReadAllLines("scanapp_temp_output.txt"))
+        Assert.Equal(2, Messages.Count)
+        Assert.All(Messages, Sub(m) Assert.StartsWith("The count could not be finalized: ", m))
     End Sub
 End Class
