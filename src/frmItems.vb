@@ -62,10 +62,18 @@ Public Class frmItems
         ' item.
         If Len(txtItemCode.Text) <= 6 Then
 
+            ' As on the area screen, an area that Val doesn't read as 1 or more is refused.
+            If Val(txtItemCode.Text) < 1 Then
+                MsgBox("The Area Number needs to be numerical")
+                txtItemCode.Text = ""
+                txtItemCode.Focus()
+                Exit Sub
+            End If
+
             btnVerify.Text = "Save"
             lblScanBarcode.Text = "Scan Area Number or Item Code"
-            ' Val normalises the area, so "007" is stored as "7" and non-numeric text such as "AB"
-            ' is stored as "0", while the label shows the raw scan.
+            ' Val normalises the area, so "007" is stored as "7", while the label shows the raw
+            ' scan.
             AreaNumber = Val(txtItemCode.Text).ToString.Trim
             LocationLabel.Text = "Area Number : " & txtItemCode.Text
             txtItemCode.Text = ""

@@ -52,6 +52,7 @@ Public Class CountTests
                     scan("   ")
                     scan("1234567")
                     scan("*123456*")
+                    scan("AB")
                     scan("1234567")
                     scan("12345678901234**")
                     scan("123456789012345")
@@ -62,7 +63,7 @@ Public Class CountTests
                 End Sub)
         menu.btnCount.PerformClick()
         menu.Close()
-        Assert.Equal({"Please scan an Area Number first", "Barcode should be maximum 14 characters"}, Messages)
+        Assert.Equal({"Please scan an Area Number first", "The Area Number needs to be numerical", "Barcode should be maximum 14 characters"}, Messages)
         Assert.Equal({"""u"",""1"",""t"",""123456"",""1234567""", """u"",""1"",""t"",""123456"",""12345678901234"""},
                      File.ReadAllLines("scanapp_temp_output.txt"))
         Assert.Equal("", cleared)
