@@ -29,32 +29,34 @@ Module functions
 
         Dim sdate, smonth, syear, stime1, stime2, ssecond As String
         Dim sReturn As String = ""
+        ' The clock is read once, so the fields can't straddle a rollover.
+        Dim dtNow As Date = Now
 
         ' Trim turns the number from Day into a string so its length can be checked for padding.
-        sdate = Trim(DateAndTime.Day(Now))
+        sdate = Trim(DateAndTime.Day(dtNow))
         If sdate.Length = 1 Then 'μήπως η ημερομηνία είναι ένας αριθμός
             sdate = "0" & sdate 'τότε συμπληρώνω και από μπροστά ένα 0
         End If
 
-        smonth = Trim(Month(Now))
+        smonth = Trim(Month(dtNow))
         If smonth.Length = 1 Then
             smonth = "0" & smonth
         End If
 
-        syear = Trim(Year(Now))
+        syear = Trim(Year(dtNow))
 
         ' Hour returns 0 to 23, so the result is in 24-hour time.
-        stime1 = Trim(Hour(Now))
+        stime1 = Trim(Hour(dtNow))
         If stime1.Length = 1 Then
             stime1 = "0" & stime1
         End If
 
-        stime2 = Trim(Minute(Now))
+        stime2 = Trim(Minute(dtNow))
         If stime2.Length = 1 Then
             stime2 = "0" & stime2
         End If
 
-        ssecond = Trim(Second(Now))
+        ssecond = Trim(Second(dtNow))
         If ssecond.Length = 1 Then
             ssecond = "0" & ssecond
         End If
