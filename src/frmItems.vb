@@ -10,7 +10,7 @@ Public Class frmItems
         InitializeComponent()
     End Sub
 
-    Private Sub frmVerify_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtItemCode.Focus()
         ' The designer places the panel at x=191, mostly off the 240-wide form; this moves it over
         ' the whole screen for the saving message.
@@ -124,7 +124,7 @@ Public Class frmItems
     ''' <summary>
     ''' Scanners that end with Enter or Tab submit the code without a button press.
     ''' </summary>
-    Private Sub txtBarcode2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtItemCode.KeyUp
+    Private Sub txtItemCode_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtItemCode.KeyUp
         If e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Enter Then
             VerifyBarcode()
         End If
@@ -132,7 +132,7 @@ Public Class frmItems
 
     Private Sub txtItemCode_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles txtItemCode.PreviewKeyDown
         ' Windows Forms moves the focus on Tab before the key comes up; keeping Tab in the box lets
-        ' a scanner's Tab suffix reach txtBarcode2_KeyUp, as Enter does.
+        ' a scanner's Tab suffix reach txtItemCode_KeyUp, as Enter does.
         e.IsInputKey = (e.KeyCode = Keys.Tab)
     End Sub
 

@@ -15,7 +15,7 @@ Public Class frmLocation
 
 #End Region
 
-    Private Sub frmVerify_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLocation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.txtLocationCode.Focus()
     End Sub
 
@@ -59,7 +59,7 @@ Public Class frmLocation
 
     End Sub
 
-    Private Sub txtBarcode1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLocationCode.KeyUp
+    Private Sub txtLocationCode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLocationCode.KeyUp
         ' Either Tab or Enter ends the entry and starts the check.
         If e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Enter Then
             VerifyBarcode()

@@ -21,7 +21,7 @@ Public Class frmLogin
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         IDBox.Focus()
         CountBox.Text = "1"
     End Sub
