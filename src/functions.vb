@@ -27,8 +27,7 @@ Module functions
     ''' </summary>
     Function CurrentDateTime() As String
 
-        Dim sdate, smonth, syear, stime1, stime2, ssecond As String
-        Dim sReturn As String = ""
+        Dim sdate, smonth, syear, shour, sminute, ssecond As String
         ' The clock is read once, so the fields can't straddle a rollover.
         Dim dtNow As Date = Now
 
@@ -46,14 +45,14 @@ Module functions
         syear = Trim(Year(dtNow))
 
         ' Hour returns 0 to 23, so the result is in 24-hour time.
-        stime1 = Trim(Hour(dtNow))
-        If stime1.Length = 1 Then
-            stime1 = "0" & stime1
+        shour = Trim(Hour(dtNow))
+        If shour.Length = 1 Then
+            shour = "0" & shour
         End If
 
-        stime2 = Trim(Minute(dtNow))
-        If stime2.Length = 1 Then
-            stime2 = "0" & stime2
+        sminute = Trim(Minute(dtNow))
+        If sminute.Length = 1 Then
+            sminute = "0" & sminute
         End If
 
         ssecond = Trim(Second(dtNow))
@@ -61,9 +60,7 @@ Module functions
             ssecond = "0" & ssecond
         End If
 
-        sReturn = syear & "-" & smonth & "-" & sdate & " " & stime1 & ":" & stime2 & ":" & ssecond
-
-        Return sReturn
+        Return syear & "-" & smonth & "-" & sdate & " " & shour & ":" & sminute & ":" & ssecond
     End Function
 
 End Module
