@@ -111,18 +111,18 @@ Public Class frmMain
                 Dim CurrentAreaCount As Long
                 Dim Output_Rec_Area As Boolean
                 Try
-                    For AreaUploadedCard As Integer = 0 To (AreaUploaded.GetUpperBound(0) - 1)
+                    For AreaIndex As Integer = 0 To (AreaUploaded.GetUpperBound(0) - 1)
                         Output_Rec_Area = False
                         CurrentAreaCount = 0
                         ' This first pass counts the area's records so the header can carry the
                         ' total before any detail lines.
                         For j As Integer = 0 To ScanData.GetUpperBound(0) - 1
-                            If AreaUploaded(AreaUploadedCard) = ScanData(j).AreaNumber Then
+                            If AreaUploaded(AreaIndex) = ScanData(j).AreaNumber Then
                                 CurrentAreaCount = CurrentAreaCount + 1
                             End If
                         Next j
                         For j As Integer = 0 To ScanData.GetUpperBound(0) - 1
-                            If AreaUploaded(AreaUploadedCard) = ScanData(j).AreaNumber Then
+                            If AreaUploaded(AreaIndex) = ScanData(j).AreaNumber Then
                                 ' The header takes its values from the first matching record only.
                                 If Output_Rec_Area = False Then
                                     tmpstr = "B"
@@ -152,7 +152,7 @@ Public Class frmMain
                             End If
                         Next j
 
-                    Next AreaUploadedCard
+                    Next AreaIndex
                     fileout.Flush()
                     fileout.Close()
                 Catch ex As Exception
