@@ -62,7 +62,7 @@ Partial Class frmMain
         Me.SavePanel.Location = New System.Drawing.Point(189, 0)
         Me.SavePanel.Size = New System.Drawing.Size(237, 268)
         Me.SavePanel.Visible = False
-        Me.SaveLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.SaveLabel.BackColor = System.Drawing.Color.FromArgb(0, 192, 0)
         Me.SaveLabel.Font = New System.Drawing.Font("Tahoma", 14.0!, System.Drawing.FontStyle.Regular)
         Me.SaveLabel.Location = New System.Drawing.Point(17, 33)
         Me.SaveLabel.Size = New System.Drawing.Size(203, 205)
