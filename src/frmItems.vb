@@ -98,7 +98,7 @@ Public Class frmItems
             swriter = New System.IO.StreamWriter("scanapp_temp_output.txt", True)
 
             ' Five quoted, comma-separated fields, for example "u","1","t","7","12345678".
-            sData = "" & """" & LoginID & """,""" & LoginCountNumber & """,""" & DTStarted & """,""" & Me.AreaNumber & """,""" & txtItemCode.Text & """"
+            sData = """" & LoginID & """,""" & LoginCountNumber & """,""" & DTStarted & """,""" & Me.AreaNumber & """,""" & txtItemCode.Text & """"
 
             txtItemCode.Text = ""
 
