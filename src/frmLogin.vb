@@ -64,13 +64,13 @@ Public Class frmLogin
 
     Private Sub IDBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles IDBox.KeyPress
         ' Enter in the ID box moves to the count number instead of logging in.
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             CountBox.Focus()
         End If
     End Sub
 
     Private Sub CountBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CountBox.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             OkButton_Click(Me, e)
         End If
     End Sub
